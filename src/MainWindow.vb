@@ -53,6 +53,10 @@ Public Class MainWindow
             Browse.Enabled = True
             Status.Text = "Can't find ""Game"" folder path automatically. Please set manually."
         End If
+        CopyHelper()
+    End Sub
+
+    Private Sub CopyHelper()
         ' Copies the bundled helper into the game folder once. Prepare_Click and Applica_Click
         ' later start it from FifaPath rather than from LocalPath.
         If My.Computer.FileSystem.FileExists(FifaPath & "fifafs-win.exe") = False Then
@@ -78,6 +82,7 @@ Public Class MainWindow
         ' Runs even when the dialog is cancelled. FifaPath then keeps its old value and is simply
         ' shown again.
         ReadyToGo()
+        CopyHelper()
     End Sub
 
     ''' <summary>

@@ -4,6 +4,7 @@
 ''' </summary>
 Module Window
     Public ReadOnly Scratch As String = NewFolder()
+    Const GameKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\EA Sports\FIFA 11"
 
     Sub New()
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", NewFolder())
@@ -14,6 +15,27 @@ Module Window
         Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(dir)
         Return dir
+    End Function
+
+    ''' <summary>
+    ''' Copies the stand-in game into a new folder and writes its Install Dir, as its installer does;
+    ''' returns its Game folder.
+    ''' </summary>
+    Function Install() As String
+        Dim dir As String = NewFolder() & "/"
+        FileIO.FileSystem.CopyDirectory(AppDomain.CurrentDomain.BaseDirectory & "Game", dir & "Game")
+        Microsoft.Win32.Registry.SetValue(GameKey, "Install Dir", dir)
+        Return dir & "Game/"
+    End Function
+
+    Sub Uninstall()
+        Microsoft.Win32.Registry.SetValue(GameKey, "Install Dir", "")
+        Microsoft.Win32.Registry.LocalMachine.OpenSubKey(GameKey.Substring(19), True).DeleteValue("Install Dir")
+    End Sub
+
+    ''' <summary>A file the program bundles in its datafile folder.</summary>
+    Function Bundled(name As String) As String
+        Return File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "datafile/" & name)
     End Function
 
     ''' <summary>Shows the window and waits until its three pictures have loaded.</summary>
