@@ -59,7 +59,7 @@ Public Class GameTests
             Assert.Equal(others, File.ReadAllLines(game & "data3.bh"))
             For Each n In {3, 4, 6, 7, 8}
                 Dim name = "pitchwearpattern_" & n & "_textures.rx3"
-                Assert.Equal(Bundled("rx3/ea/" & name), File.ReadAllText(game & "data/sceneassets/pitch/" & name))
+                Assert.Equal(Bundled("rx3/ea/" & name), Loose(game, name))
             Next
             Assert.Equal(100, w.Progress.Value)
             Assert.Equal("data3.bh Sucessfully Prepared.", w.Status.Text)

@@ -38,6 +38,11 @@ Module Window
         Return File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "datafile/" & name)
     End Function
 
+    ''' <summary>A loose file in the game's pitch folder.</summary>
+    Function Loose(game As String, name As String) As String
+        Return File.ReadAllText(game & "data/sceneassets/pitch/" & name)
+    End Function
+
     ''' <summary>Shows the window and waits until its three pictures have loaded.</summary>
     Function Open() As MainWindow
         Dim w As New MainWindow()
