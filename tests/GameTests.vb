@@ -51,6 +51,18 @@ Public Class GameTests
     End Sub
 
     <Fact>
+    Sub AMissingBundledHelperIsReportedInRed()
+        Uninstall()
+        Using w = Open()
+            w.LocalPath = NewFolder()
+            w.GameFolderBrowserDialog.SelectedPath = Install().TrimEnd("/"c)
+            Browse(w, DialogResult.OK)
+            Assert.Equal("Can't Find some file or ""datafile"" Folder!", w.Status.Text)
+            Assert.Equal(Drawing.Color.Red, w.Status.ForeColor)
+        End Using
+    End Sub
+
+    <Fact>
     Sub PrepareUnlocksTheWearPatternsAndWritesTheOriginals()
         Dim game = Install()
         Using w = Open()

@@ -4,7 +4,7 @@
 ''' </summary>
 Module Window
     Public ReadOnly Scratch As String = NewFolder()
-    Const GameKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\EA Sports\FIFA 11"
+    Const GameKey As String = "SOFTWARE\Wow6432Node\EA Sports\FIFA 11"
 
     Sub New()
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", NewFolder())
@@ -24,13 +24,16 @@ Module Window
     Function Install() As String
         Dim dir As String = NewFolder() & "/"
         FileIO.FileSystem.CopyDirectory(AppDomain.CurrentDomain.BaseDirectory & "Game", dir & "Game")
-        Microsoft.Win32.Registry.SetValue(GameKey, "Install Dir", dir)
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(GameKey)
+            key.SetValue("Install Dir", dir)
+        End Using
         Return dir & "Game/"
     End Function
 
     Sub Uninstall()
-        Microsoft.Win32.Registry.SetValue(GameKey, "Install Dir", "")
-        Microsoft.Win32.Registry.LocalMachine.OpenSubKey(GameKey.Substring(19), True).DeleteValue("Install Dir")
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(GameKey)
+            key.DeleteValue("Install Dir", False)
+        End Using
     End Sub
 
     ''' <summary>A file the program bundles in its datafile folder.</summary>
