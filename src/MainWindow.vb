@@ -213,29 +213,29 @@ Public Class MainWindow
             ' For each of pitchcolor_1 to 5, the helper first runs -delfrombh on data3.big for
             ' that entry, and only after it exits is hqturf.rx3 copied to the matching loose file.
             ' The same source texture fills all five slots.
-            Dim myProcess As Process = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" data/sceneassets/pitch/pitchcolor_1_textures.rx3")
+            Dim myProcess As Process = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" /data/sceneassets/pitch/pitchcolor_1_textures.rx3")
             ' Polls every 50 ms until the helper exits, so each removal finishes before the copy
             ' that depends on it. The UI thread is blocked while it waits.
             While myProcess.HasExited = False
                 System.Threading.Thread.Sleep(50)
             End While
             My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\turf\hqturf.rx3", FifaPath & "data\sceneassets\pitch\pitchcolor_1_textures.rx3", True)
-            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" data/sceneassets/pitch/pitchcolor_2_textures.rx3")
+            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" /data/sceneassets/pitch/pitchcolor_2_textures.rx3")
             While myProcess.HasExited = False
                 System.Threading.Thread.Sleep(50)
             End While
             My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\turf\hqturf.rx3", FifaPath & "data\sceneassets\pitch\pitchcolor_2_textures.rx3", True)
-            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" data/sceneassets/pitch/pitchcolor_3_textures.rx3")
+            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" /data/sceneassets/pitch/pitchcolor_3_textures.rx3")
             While myProcess.HasExited = False
                 System.Threading.Thread.Sleep(50)
             End While
             My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\turf\hqturf.rx3", FifaPath & "data\sceneassets\pitch\pitchcolor_3_textures.rx3", True)
-            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" data/sceneassets/pitch/pitchcolor_4_textures.rx3")
+            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" /data/sceneassets/pitch/pitchcolor_4_textures.rx3")
             While myProcess.HasExited = False
                 System.Threading.Thread.Sleep(50)
             End While
             My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\turf\hqturf.rx3", FifaPath & "data\sceneassets\pitch\pitchcolor_4_textures.rx3", True)
-            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" data/sceneassets/pitch/pitchcolor_5_textures.rx3")
+            myProcess = System.Diagnostics.Process.Start(FifaPath & "fifafs-win.exe", "-delfrombh """ & FifaPath & "\data3.big"" /data/sceneassets/pitch/pitchcolor_5_textures.rx3")
             While myProcess.HasExited = False
                 System.Threading.Thread.Sleep(50)
             End While
