@@ -167,6 +167,7 @@ Public Class MainWindow
                 End Select
             Catch ex As System.IO.FileNotFoundException
                 Status.Text = "Can't Find rx3 file!"
+                Exit Sub
             End Try
             Progress.Value = 50
         End If
@@ -203,6 +204,7 @@ Public Class MainWindow
                 End Select
             Catch ex As System.IO.FileNotFoundException
                 Status.Text = "Can't Find rx3 file!"
+                Exit Sub
             End Try
         End If
         Progress.Value = 70
