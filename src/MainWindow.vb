@@ -134,11 +134,11 @@ Public Class MainWindow
         Progress.Value = 20
         ' Picks the bundled subfolder from the quality radio buttons. For example, 2GK checked
         ' with index 3 reads datafile\rx3\2gk\heavy.rx3.
-        Dim QualityPark As String
+        Dim QualityFolder As String
         If Q_2gk.Checked = True Then
-            QualityPark = "2gk"
+            QualityFolder = "2gk"
         Else
-            QualityPark = "1gk"
+            QualityFolder = "1gk"
         End If
         ' Pitch Model 1 uses wear patterns 3 and 4. For indices 1 to 5, one source texture is
         ' copied to both slots. Index 0 instead restores the separate per-slot files from
@@ -150,20 +150,20 @@ Public Class MainWindow
                         My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\ea\pitchwearpattern_3_textures.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
                         My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\ea\pitchwearpattern_4_textures.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                     Case 1
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                     Case 2
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                     Case 3
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                     Case 4
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                     Case 5
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_3_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_4_textures.rx3", True)
                 End Select
             Catch ex As System.IO.FileNotFoundException
                 Status.Text = "Can't Find rx3 file!"
@@ -182,25 +182,25 @@ Public Class MainWindow
                         My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\ea\pitchwearpattern_7_textures.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
                         My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\ea\pitchwearpattern_8_textures.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                     Case 1
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\slightly.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                     Case 2
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\very.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                     Case 3
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\heavy.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                     Case 4
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\full.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                     Case 5
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
-                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityPark & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_6_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_7_textures.rx3", True)
+                        My.Computer.FileSystem.CopyFile(LocalPath & "\datafile\rx3\" & QualityFolder & "\clean.rx3", FifaPath & "data\sceneassets\pitch\pitchwearpattern_8_textures.rx3", True)
                 End Select
             Catch ex As System.IO.FileNotFoundException
                 Status.Text = "Can't Find rx3 file!"
